@@ -105,7 +105,7 @@ Public Class Form1Tests
                 ' Save takes the name literally: on Linux this is one file in the working folder.
                 Using objImage As Image = Image.FromFile("c:\Renrelix_ExportFrame" & CStr(objCases(i, 1)))
                     Assert.Equal(CType(objCases(i, 2), ImageFormat).Guid, objImage.RawFormat.Guid)
-                    Assert.Equal(2, PageOf(New Bitmap(objImage)))
+                    Assert.Equal(2, PageOf(objImage))
                 End Using
             Next
         Finally
