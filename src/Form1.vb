@@ -16,8 +16,8 @@ Partial Public Class Form1
 #Region " Picture Viewer Routines "
 
     Private Sub cmdGo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGo.Click
-        ' The typed text is passed to LoadFrame without range checks. CInt rounds half to even, so
-        ' "2.5" gives 2, and non-numeric text raises InvalidCastException.
+        ' Text that is no page of the file is refused. CInt rounds half to even, so "2.5" gives 2.
+        If Not IsPageNoValid() Then Exit Sub
         PictureViewer1.LoadFrame(Application.StartupPath + m_strFilePath, CInt(txtPageNo.Text()))
         PictureViewer1.ZoomToFit()
         PictureViewer1.ShowBorder = False
@@ -31,10 +31,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub cmdPrev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrev.Click
-        ' The page is read with CDbl, so fractions survive the step and are rounded only by CInt
-        ' below, e.g. "2.5" becomes 1.5, which loads page 2. Values at or below 1 clamp to 1.
-        If (CDbl(txtPageNo.Text()) > 1) Then
-            txtPageNo.Text = CStr(CDbl(txtPageNo.Text()) - 1)
+        ' The page is read with CInt, as GO reads it, so "2.5" is page 2 and steps back to page 1.
+        ' Page 1 stays at 1.
+        If Not IsPageNoValid() Then Exit Sub
+        If (CInt(txtPageNo.Text()) > 1) Then
+            txtPageNo.Text = CStr(CInt(txtPageNo.Text()) - 1)
         Else
             txtPageNo.Text = CStr(1)
         End If
@@ -46,12 +47,12 @@ Partial Public Class Form1
 
     Private Sub cmdNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNext.Click
         Dim intTotalPage As Integer
+        If Not IsPageNoValid() Then Exit Sub
         ' The frame count is read from the file on every click rather than from lblTotalPage.
         intTotalPage = PictureViewer1.GetFrameCount(Application.StartupPath + m_strFilePath)
-        ' A page at or past the total clamps to the total, so repeated clicks stay on the last
-        ' page.
-        If (CDbl(txtPageNo.Text()) < intTotalPage) Then
-            txtPageNo.Text = CStr(CDbl(txtPageNo.Text()) + 1)
+        ' The last page stays at the total, so repeated clicks stay on the last page.
+        If (CInt(txtPageNo.Text()) < intTotalPage) Then
+            txtPageNo.Text = CStr(CInt(txtPageNo.Text()) + 1)
         Else
             txtPageNo.Text = CStr(intTotalPage)
         End If
@@ -70,29 +71,45 @@ Partial Public Class Form1
     End Sub
 
     Private Sub cmdBMP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBMP.Click
+        If Not IsPageNoValid() Then Exit Sub
         PictureViewer1.ExportFrame(Application.StartupPath + m_strFilePath, "c:\Renrelix_ExportFrame", "BMP", CInt(txtPageNo.Text()))
         MsgBox("Export c:\Renrelix_ExportFrame.bmp is Completed!")
     End Sub
 
     Private Sub cmdGIF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGIF.Click
+        If Not IsPageNoValid() Then Exit Sub
         PictureViewer1.ExportFrame(Application.StartupPath + m_strFilePath, "c:\Renrelix_ExportFrame", "GIF", CInt(txtPageNo.Text()))
         MsgBox("Export c:\Renrelix_ExportFrame.gif is Completed!")
     End Sub
 
     Private Sub cmdJPG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdJPG.Click
+        If Not IsPageNoValid() Then Exit Sub
         PictureViewer1.ExportFrame(Application.StartupPath + m_strFilePath, "c:\Renrelix_ExportFrame", "JPG", CInt(txtPageNo.Text()))
         MsgBox("Export c:\Renrelix_ExportFrame.jpg is Completed!")
     End Sub
 
     Private Sub cmdPNG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPNG.Click
+        If Not IsPageNoValid() Then Exit Sub
         PictureViewer1.ExportFrame(Application.StartupPath + m_strFilePath, "c:\Renrelix_ExportFrame", "PNG", CInt(txtPageNo.Text()))
         MsgBox("Export c:\Renrelix_ExportFrame.png is Completed!")
     End Sub
 
     Private Sub cmdTIF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTIF.Click
+        If Not IsPageNoValid() Then Exit Sub
         PictureViewer1.ExportFrame(Application.StartupPath + m_strFilePath, "c:\Renrelix_ExportFrame", "TIF", CInt(txtPageNo.Text()))
         MsgBox("Export c:\Renrelix_ExportFrame.tiff is Completed!")
     End Sub
+
+    ' True when txtPageNo holds a number from 1 to the file's page count; else tells the user.
+    Private Function IsPageNoValid() As Boolean
+        Dim intTotalPage As Integer
+        intTotalPage = PictureViewer1.GetFrameCount(Application.StartupPath + m_strFilePath)
+        If IsNumeric(txtPageNo.Text()) AndAlso CDbl(txtPageNo.Text()) >= 1 AndAlso CDbl(txtPageNo.Text()) <= intTotalPage Then
+            Return True
+        End If
+        MsgBox("Page No. must be a number from 1 to " + CStr(intTotalPage) + "!")
+        Return False
+    End Function
 #End Region
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Pages are 1-based here: the first frame is loaded as 1.

@@ -10,6 +10,7 @@ Public Class Form1Tests
 
     Private ReadOnly m_Form As WindowsApplication1.Form1
     Private ReadOnly m_strCopiedFile As String
+    Private ReadOnly m_Timer As New Timer
 
     Public Sub New()
         ' Under dotnet test Application.StartupPath is the test host's folder: Form1 reads
@@ -21,9 +22,14 @@ Public Class Form1Tests
         End If
         m_Form = New WindowsApplication1.Form1
         m_Form.Show()
+        ' Closes each message box that a click opens.
+        m_Timer.Interval = 200
+        AddHandler m_Timer.Tick, AddressOf CloseMessageBoxes
+        m_Timer.Start()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        m_Timer.Dispose()
         m_Form.Dispose()
         If Not m_strCopiedFile Is Nothing Then File.Delete(m_strCopiedFile)
     End Sub
@@ -56,6 +62,10 @@ Public Class Form1Tests
         m_Form.txtPageNo.Text = "2"
         m_Form.cmdGo.PerformClick()
         AssertPage(2)
+        ' Text that is no page is refused, and the page shown stays.
+        m_Form.txtPageNo.Text = "abc"
+        m_Form.cmdGo.PerformClick()
+        Assert.Equal(2, PageOf(m_Form.PictureViewer1.Image))
     End Sub
 
     <Fact()> Public Sub TopShowsFirstPage()
@@ -71,12 +81,25 @@ Public Class Form1Tests
         m_Form.cmdPrev.PerformClick()
         m_Form.cmdPrev.PerformClick()
         AssertPage(1)
+        m_Form.txtPageNo.Text = ""
+        m_Form.cmdPrev.PerformClick()
+        Assert.Equal(1, PageOf(m_Form.PictureViewer1.Image))
+        ' A fraction is read as GO reads it: "1.4" is page 1, which stays.
+        m_Form.txtPageNo.Text = "1.4"
+        m_Form.cmdPrev.PerformClick()
+        AssertPage(1)
     End Sub
 
     <Fact()> Public Sub NextStepsOnAndStaysAtLast()
         m_Form.cmdNext.PerformClick()
         AssertPage(2)
         m_Form.cmdNext.PerformClick()
+        m_Form.cmdNext.PerformClick()
+        AssertPage(3)
+        m_Form.txtPageNo.Text = "abc"
+        m_Form.cmdNext.PerformClick()
+        Assert.Equal(3, PageOf(m_Form.PictureViewer1.Image))
+        m_Form.txtPageNo.Text = "2.6"
         m_Form.cmdNext.PerformClick()
         AssertPage(3)
     End Sub
@@ -90,13 +113,13 @@ Public Class Form1Tests
         Dim strOldDirectory As String = Environment.CurrentDirectory
         Dim strDirectory As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(strDirectory)
-        ' Closes each message box that an export opens.
-        Dim objTimer As New Timer
-        objTimer.Interval = 200
-        AddHandler objTimer.Tick, AddressOf CloseMessageBoxes
-        objTimer.Start()
         Try
             Environment.CurrentDirectory = strDirectory
+            ' A page that the file lacks is refused: nothing is written.
+            m_Form.txtPageNo.Text = "9"
+            m_Form.cmdBMP.PerformClick()
+            Assert.Empty(Directory.GetFiles(strDirectory))
+            m_Form.txtPageNo.Text = "1"
             m_Form.cmdNext.PerformClick()
             Dim objCases(,) As Object = {{m_Form.cmdBMP, ".bmp", ImageFormat.Bmp}, {m_Form.cmdGIF, ".gif", ImageFormat.Gif}, _
                 {m_Form.cmdJPG, ".jpg", ImageFormat.Jpeg}, {m_Form.cmdPNG, ".png", ImageFormat.Png}, {m_Form.cmdTIF, ".tiff", ImageFormat.Tiff}}
@@ -109,7 +132,6 @@ Public Class Form1Tests
                 End Using
             Next
         Finally
-            objTimer.Dispose()
             Environment.CurrentDirectory = strOldDirectory
             Directory.Delete(strDirectory, True)
         End Try
