@@ -24,7 +24,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub cmdTop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTop.Click
-        txtPageNo.Text = CStr(1)
+        txtPageNo.Text = "1"
         PictureViewer1.LoadFrame(Application.StartupPath + m_strFilePath, CInt(txtPageNo.Text()))
         PictureViewer1.ZoomToFit()
         PictureViewer1.ShowBorder = False
@@ -37,7 +37,7 @@ Partial Public Class Form1
         If (CInt(txtPageNo.Text()) > 1) Then
             txtPageNo.Text = CStr(CInt(txtPageNo.Text()) - 1)
         Else
-            txtPageNo.Text = CStr(1)
+            txtPageNo.Text = "1"
         End If
 
         PictureViewer1.LoadFrame(Application.StartupPath + m_strFilePath, CInt(txtPageNo.Text()))
@@ -117,7 +117,7 @@ Partial Public Class Form1
         PictureViewer1.LoadFrame(Application.StartupPath + m_strFilePath, 1)
         ' lblTotalPage is set only here and in Button1_Click.
         lblTotalPage.Text = CStr(PictureViewer1.GetFrameCount(Application.StartupPath + m_strFilePath))
-        txtPageNo.Text = CStr(1)
+        txtPageNo.Text = "1"
         PictureViewer1.ZoomToFit()
         PictureViewer1.ShowBorder = False
     End Sub
@@ -126,7 +126,7 @@ Partial Public Class Form1
         m_strFilePath = "\Multipage.tif"
         PictureViewer1.LoadFrame(Application.StartupPath + m_strFilePath, 1)
         lblTotalPage.Text = CStr(PictureViewer1.GetFrameCount(Application.StartupPath + m_strFilePath))
-        txtPageNo.Text = CStr(1)
+        txtPageNo.Text = "1"
         PictureViewer1.ZoomToFit()
         PictureViewer1.ShowBorder = False
     End Sub
